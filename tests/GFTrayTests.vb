@@ -14,13 +14,6 @@ Public Class GFTrayTests
         Return frm
     End Function
 
-    ' Mono's NotifyIcon leaves itself out of FrmMain's components, so the test disposes it, while
-    ' Windows Forms still runs; its finalizer would fail at the end of the test run (README).
-    Private Shared Sub CloseTray(frm As GFTray.FrmMain)
-        frm.Close()
-        frm.NIcon.Dispose()
-    End Sub
-
     <Fact>
     Public Sub Start_LoadsHiddenWithTrayIcon()
         Dim frm As GFTray.FrmMain = Nothing
@@ -29,7 +22,7 @@ Public Class GFTrayTests
         Assert.True(frm.NIcon.Visible)
         Assert.Equal("Ty2y游戏加速", frm.NIcon.Text)
         Assert.Equal(16, frm.NIcon.Icon.Width)
-        CloseTray(frm)
+        frm.Close()
     End Sub
 
     <Fact>
@@ -57,7 +50,7 @@ Public Class GFTrayTests
         closer.Dispose()
         Assert.Equal("Ty2y游戏加速", errorBox)
         Assert.False(frm.IsDisposed)
-        CloseTray(frm)
+        frm.Close()
     End Sub
 
     <Fact>

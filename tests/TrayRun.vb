@@ -24,9 +24,6 @@ Friend Module TrayRun
                                   End If
                               End Sub
         Application.Run(frm)
-        ' Mono's NotifyIcon leaves itself out of FrmMain's components, so nothing disposes it, and its
-        ' finalizer fails once Windows Forms has ended (README).
-        GC.SuppressFinalize(frm.NIcon)
         If args(0) = "SessionEnding" Then
             Dim key As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\SelneTo\Game Fire")
             Console.Write(key.GetValue("GameMode") & " " & key.GetValueKind("GameMode").ToString())

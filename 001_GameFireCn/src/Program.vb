@@ -4,7 +4,6 @@ Module Program
         FrmProgress.LblProgress.Text = "正在整理内存..."
         FrmProgress.Show()
         Application.DoEvents()
-        FrmProgress.Refresh()
         If My.Settings.MemDefrag = True Then
             Defrag_Memory()
         End If

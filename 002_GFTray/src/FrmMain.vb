@@ -6,6 +6,9 @@ Public Class FrmMain
 
     Private Sub FrmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Visible = False
+        ' Mono's NotifyIcon leaves itself out of the container that it is made with; in it, the icon is
+        ' disposed with the form, before Windows Forms ends.
+        components.Add(NIcon)
         AddHandler SystemEvents.SessionEnding, New SessionEndingEventHandler(AddressOf TurnOff_GameMode)
         Dim MainHandle As Process = Process.GetCurrentProcess()
         ' Passing -1 for both sizes asks Windows to trim this process's working set once at
