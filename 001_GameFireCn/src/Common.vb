@@ -4,7 +4,7 @@ Module Common
     'Common
     Friend RootDir As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\SelneTo\Game Fire"
     Friend GMFile As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\SelneTo\Game Fire\" & "game_mode"
-    Private Declare Auto Function SetProcessWorkingSetSize Lib "kernel32.dll" (ByVal procHandle As IntPtr, ByVal min As Integer, ByVal max As Integer) As Boolean
+    Private Declare Auto Function SetProcessWorkingSetSize Lib "kernel32.dll" (ByVal procHandle As IntPtr, ByVal min As IntPtr, ByVal max As IntPtr) As Boolean
 
     Friend Sub Defrag_Memory()
         Dim Processes As System.Diagnostics.Process() = System.Diagnostics.Process.GetProcesses
@@ -12,9 +12,10 @@ Module Common
             Try
                 ' Passing -1 for both limits asks Windows to trim the working set; processes whose
                 ' handle cannot be opened throw and are skipped.
-                SetProcessWorkingSetSize(p.Handle, -1, -1)
+                SetProcessWorkingSetSize(p.Handle, New IntPtr(-1), New IntPtr(-1))
             Catch ex As Exception
             End Try
+            p.Dispose()
         Next
     End Sub
 

@@ -13,7 +13,7 @@ Public Class FrmMain
         Dim MainHandle As Process = Process.GetCurrentProcess()
         ' Passing -1 for both sizes asks Windows to trim this process's working set once at
         ' startup.
-        SetProcessWorkingSetSize(MainHandle.Handle, -1, -1)
+        SetProcessWorkingSetSize(MainHandle.Handle, New IntPtr(-1), New IntPtr(-1))
     End Sub
 
     Private Sub NIcon_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles NIcon.DoubleClick
@@ -28,7 +28,7 @@ Public Class FrmMain
     End Sub
 
     <DllImport("kernel32.dll", EntryPoint:="SetProcessWorkingSetSize", CharSet:=CharSet.Auto, SetLastError:=True)> _
-    Private Shared Function SetProcessWorkingSetSize(ByVal procHandle As IntPtr, ByVal min As Integer, ByVal max As Integer) As Boolean
+    Private Shared Function SetProcessWorkingSetSize(ByVal procHandle As IntPtr, ByVal min As IntPtr, ByVal max As IntPtr) As Boolean
     End Function
 
     Private Sub TurnOff_GameMode()
