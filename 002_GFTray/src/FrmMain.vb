@@ -10,10 +10,9 @@ Public Class FrmMain
         ' disposed with the form, before Windows Forms ends.
         components.Add(NIcon)
         AddHandler SystemEvents.SessionEnding, New SessionEndingEventHandler(AddressOf TurnOff_GameMode)
-        Dim MainHandle As Process = Process.GetCurrentProcess()
         ' Passing -1 for both sizes asks Windows to trim this process's working set once at
         ' startup.
-        SetProcessWorkingSetSize(MainHandle.Handle, New IntPtr(-1), New IntPtr(-1))
+        SetProcessWorkingSetSize(Process.GetCurrentProcess().Handle, New IntPtr(-1), New IntPtr(-1))
     End Sub
 
     Private Sub NIcon_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles NIcon.DoubleClick
