@@ -1,4 +1,3 @@
-Imports Microsoft.VisualBasic.MyServices.Internal
 Imports System.Runtime.InteropServices
 Module Common
     'Common
